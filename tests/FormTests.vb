@@ -14,6 +14,11 @@ Public Class FormTests
     Private frm As WMSOPUpdtupd
 
     Public Sub New()
+        Seed()
+    End Sub
+
+    ''' <summary>Each test's own rows: a year, two stock types, locations of two branches, two items.</summary>
+    Private Sub Seed()
         Sql("delete from WMSTran; delete from icloca; delete from icstocktypes; delete from icitems; delete from adyears;" &
             "insert into adyears values ('2026', '2026-04-01');" &
             "insert into icstocktypes values (1, 'Fresh'), (2, 'Damaged');" &
@@ -256,7 +261,7 @@ Public Class FormTests
             Assert.Equal(c(3), MessageOf(Sub() Click("cmdSav")))
             Assert.Equal(0, Rows("select * from WMSTran").Count)
             frm.Dispose()
-            Sql("update icloca set iscancel=0 where brancode=1 and locacode<3; insert into icstocktypes values (1, 'Fresh') on conflict do nothing")
+            Seed()
         Next
     End Sub
 
