@@ -108,7 +108,7 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub J1_OpenShowsTitleYearAndThisBranchsLists()
+    Public Sub OpenShowsTitleYearAndThisBranchsLists()
         Open()
         Dim ver As String = FileVersionInfo.GetVersionInfo(GetType(WMSOPUpdtupd).Assembly.Location).FileVersion
         Assert.NotEmpty(ver)
@@ -124,7 +124,7 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub J2_ReopenShowsTheSavedEntry()
+    Public Sub ReopenShowsTheSavedEntry()
         InsertSaved()
         Open("7", "V7", "TILE02")
         Dim shown = {"itemcode", "itemuniqid", "qty", "rate", "AMOUNT", "locadesc", "stocktypedesc", "itemdesc", "pkngunit", "packsize", "mtrspctn"}.Select(Function(n) Ctl(n).Text)
@@ -132,7 +132,7 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub J3_ItemCodeFillsDetailsOrWarnsAndClears()
+    Public Sub ItemCodeFillsDetailsOrWarnsAndClears()
         Open()
         TypeInto("itemcode", "TILE01")
         TypeInto("qty", "")
@@ -145,7 +145,7 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub J4_HelpListPicksAnItemAndKeepsTheCodeWhenClosed()
+    Public Sub HelpListPicksAnItemAndKeepsTheCodeWhenClosed()
         Open()
         OnDialog(Sub() CType(Ctl("h_itemcode"), Button).PerformClick(),
                  Sub(help)
@@ -163,7 +163,7 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub J5_AmountFollowsQuantityAndRate()
+    Public Sub AmountFollowsQuantityAndRate()
         Open()
         TypeInto("qty", "7")
         TypeInto("rate", "1.234")
@@ -173,7 +173,7 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub J6_SaveNewWritesTheRowAndCostRateAndCloses()
+    Public Sub SaveNewWritesTheRowAndCostRateAndCloses()
         Open()
         TypeInto("itemcode", "TILE01")
         TypeInto("qty", "100")
@@ -192,7 +192,7 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub J7_SaveReopenedUpdatesTheSameRow()
+    Public Sub SaveReopenedUpdatesTheSameRow()
         InsertSaved()
         Open("7", "V7", "TILE02")
         TypeInto("rate", "3")
@@ -204,7 +204,7 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub J8_CloseWritesNothing()
+    Public Sub CloseWritesNothing()
         Open()
         TypeInto("itemcode", "TILE01")
         TypeInto("qty", "5")
@@ -214,7 +214,7 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub J9_EnterMovesToTheNextField()
+    Public Sub EnterMovesToTheNextField()
         Open()
         TypeInto("qty", "7")
         SendKeys.Send("{ENTER}")
