@@ -61,7 +61,7 @@ Public Class WMSOPUpdtupd
         Return Replace(value, "'", "''")
     End Function
 
-    Private Sub OEUpdtSQT_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub WMSOPUpdtupd_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim cVersion As String = ""
         Dim strName As String = Me.[GetType]().Assembly.GetName().Name
         strName = strName & ".dll"
