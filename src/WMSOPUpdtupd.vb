@@ -197,8 +197,8 @@ Public Class WMSOPUpdtupd
     End Sub
 
     Private Sub cmdsav_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSav.Click
-        Dim dtmt As DataTable
-        Dim dtFrom As Double
+        Dim dtYR As DataTable
+        Dim nextTranno As Double
 
         Dim dt As DataTable
         Dim costrate As Double
@@ -209,12 +209,12 @@ Public Class WMSOPUpdtupd
         ' Re-reads the year start so the saved voucher date always follows the current year
         ' record. If the year has no row or no start date, the picker keeps its current value.
         mQuery = "Select * from adyears where yearid='" & SqlStr(sYearId) & "' "
-        dtmt = getdata(dsnCompType, dsnCompStr, mQuery)
-        If dtmt.Rows.Count < 1 Then
+        dtYR = getdata(dsnCompType, dsnCompStr, mQuery)
+        If dtYR.Rows.Count < 1 Then
         Else
-            If IsDBNull(dtmt.Rows(0)!yearfrom) Then
+            If IsDBNull(dtYR.Rows(0)!yearfrom) Then
             Else
-                docdate.Value = CDate(dtmt.Rows(0)!yearfrom)
+                docdate.Value = CDate(dtYR.Rows(0)!yearfrom)
             End If
         End If
 
@@ -255,20 +255,20 @@ Public Class WMSOPUpdtupd
                      "vochtype='" & SqlStr(doctype.Text) & "' "
             mQuery = mQuery & "and tranno is not null "
 
-            dtFrom = 0
+            nextTranno = 0
             Dim dtMax As New DataTable
             dtMax = getdataseq(dsnCompType, dsnCompStr, mQuery)
             If dtMax.Rows.Count <= 0 Then
-                dtFrom = 0
+                nextTranno = 0
             Else
                 If IsDBNull(dtMax.Rows(0)!tranno) Then
-                    dtFrom = 0
+                    nextTranno = 0
                 Else
-                    dtFrom = Val(dtMax.Rows(0)!tranno)
+                    nextTranno = Val(dtMax.Rows(0)!tranno)
                 End If
             End If
-            dtFrom = dtFrom + 1
-            tranno.Text = dtFrom
+            nextTranno = nextTranno + 1
+            tranno.Text = nextTranno
         End If
 
         If Len(Trim(docno.Text)) <= 0 Or docno.Text = "**NEW**" Then
@@ -342,9 +342,6 @@ Public Class WMSOPUpdtupd
             Exit Sub
         End If
 
-        Dim dtCp As Double
-
-        dtCp = 0
         costrate = 0
         ' Average cost is signed quantity over signed cost amount across all uncancelled rows for
         ' this branch and item. Example: a debit of 100 costing 500 and a credit of 20 costing 100
@@ -356,12 +353,12 @@ Public Class WMSOPUpdtupd
                           "itemcode='" & SqlStr(Trim(itemcode.Text)) & "' "
         dt = getdata(dsnCompType, dsnCompStr, mQuery)
         If dt.Rows.Count >= 1 Then
-            dtCp = IIf(IsDBNull(dt.Rows(0)!costamnt), 0, Val(dt.Rows(0)!costamnt))
-            dtCp = calcDiv(dtCp, IIf(IsDBNull(dt.Rows(0)!costqty), 0, Val(dt.Rows(0)!costqty)))
+            costrate = IIf(IsDBNull(dt.Rows(0)!costamnt), 0, Val(dt.Rows(0)!costamnt))
+            costrate = calcDiv(costrate, IIf(IsDBNull(dt.Rows(0)!costqty), 0, Val(dt.Rows(0)!costqty)))
         End If
         ' The where clause has only itemcode, so the rate from this branch's rows is written to
         ' the item record for every branch.
-        mQuery = "update icitems set costrate=" & dtCp & " where itemcode='" & SqlStr(Trim(itemcode.Text)) & "' "
+        mQuery = "update icitems set costrate=" & costrate & " where itemcode='" & SqlStr(Trim(itemcode.Text)) & "' "
         mErrMessage = exec_sql(dsnCompType, dsnCompStr, mQuery)
         ' Closes after the cost update whatever exec_sql returned for it.
         Close()
