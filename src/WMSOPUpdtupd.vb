@@ -343,7 +343,7 @@ Public Class WMSOPUpdtupd
         End If
 
         costrate = 0
-        ' Average cost is signed quantity over signed cost amount across all uncancelled rows for
+        ' Average cost is signed cost amount over signed quantity across all uncancelled rows for
         ' this branch and item. Example: a debit of 100 costing 500 and a credit of 20 costing 100
         ' give 80 and 400, so the rate is 5.
         mQuery = "select sum(abs(isnull(qty,0))*isnull(drcrsign,0)) as costqty,sum(isnull(costamnt,0)*isnull(drcrsign,0)) as costamnt "
