@@ -22,7 +22,7 @@ Public Class WMSOPUpdtupd
         Select Case keyPressed
             Case Keys.Enter
                 Dim ctlName As String
-                ctlName = (ActiveControl.GetType.Name.Trim.ToString.ToUpper)
+                ctlName = ActiveControl.GetType.Name.Trim.ToUpper
                 If ctlName = "NumericUpDown".ToUpper Then
                     Windows.Forms.SendKeys.Send("{tab}")
                     Return True
@@ -63,7 +63,7 @@ Public Class WMSOPUpdtupd
 
     Private Sub WMSOPUpdtupd_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim cVersion As String = ""
-        Dim strName As String = Me.[GetType]().Assembly.GetName().Name
+        Dim strName As String = Me.GetType().Assembly.GetName().Name
         strName = strName & ".dll"
 
 
@@ -74,7 +74,7 @@ Public Class WMSOPUpdtupd
             cVersion = compInfo.FileVersion.ToString()
         End If
 
-        Text = sMenudesc & " @ " & sCompName & "" & " (" & sUserId & ")" & " Ver. " & cVersion
+        Text = sMenudesc & " @ " & sCompName & " (" & sUserId & ")" & " Ver. " & cVersion
 
         brancode.Text = sBranCode
         ' Binding happens before the record lookup below, which selects by value in these lists.
@@ -127,11 +127,11 @@ Public Class WMSOPUpdtupd
             Else
                 ' Selection is by locacode and stocktypecode, so both lists must already be bound
                 ' before this runs.
-                locadesc.SelectedValue = (Val(dt.Rows(0)!locacode))
+                locadesc.SelectedValue = Val(dt.Rows(0)!locacode)
             End If
             If IsDBNull(dt.Rows(0)!stocktypecode) Then
             Else
-                stocktypedesc.SelectedValue = (Val(dt.Rows(0)!stocktypecode))
+                stocktypedesc.SelectedValue = Val(dt.Rows(0)!stocktypecode)
             End If
         End If
         Dim itemdt As DataTable = GetItems(itemcode.Text)
@@ -222,24 +222,20 @@ Public Class WMSOPUpdtupd
         ' no earlier one has failed, so at most one warning is shown.
         misErrors = VariantType.Empty
         If misErrors <= 0 And Len(Trim(itemcode.Text)) <= 0 Then
-            Dim dr As VariantType
-            dr = MsgBox("Invalid Item, Document cannot be Saved!", , "WARNING")
+            MsgBox("Invalid Item, Document cannot be Saved!", , "WARNING")
             misErrors = misErrors + 1
         End If
 
         If misErrors <= 0 And Val(locadesc.SelectedValue) <= 0 Then
-            Dim dr As VariantType
-            dr = MsgBox("Invalid Location, Document cannot be Saved!", , "WARNING")
+            MsgBox("Invalid Location, Document cannot be Saved!", , "WARNING")
             misErrors = misErrors + 1
         End If
         If misErrors <= 0 And Len(Trim(stocktypedesc.Text)) <= 0 Then
-            Dim dr As VariantType
-            dr = MsgBox("Invalid Stock Type, Document cannot be Saved!", , "WARNING")
+            MsgBox("Invalid Stock Type, Document cannot be Saved!", , "WARNING")
             misErrors = misErrors + 1
         End If
         If misErrors <= 0 And Val(qty.Text) = 0 Then
-            Dim dr As VariantType
-            dr = MsgBox("Invalid Quantity, Document cannot be Saved!", , "WARNING")
+            MsgBox("Invalid Quantity, Document cannot be Saved!", , "WARNING")
             misErrors = misErrors + 1
         End If
         If misErrors > 0 Then Exit Sub
@@ -256,7 +252,7 @@ Public Class WMSOPUpdtupd
             mQuery = mQuery & "and tranno is not null "
 
             nextTranno = 0
-            Dim dtMax As New DataTable
+            Dim dtMax As DataTable
             dtMax = getdataseq(dsnCompType, dsnCompStr, mQuery)
             If dtMax.Rows.Count <= 0 Then
                 nextTranno = 0
@@ -292,7 +288,7 @@ Public Class WMSOPUpdtupd
         Else
             mQuery = "Insert Into WMSTran(brancode,vochtype,vochno,tranno,iscancel) "
             mQuery = mQuery & "Values(" & Val(brancode.Text) & ",'" & SqlStr(Trim(doctype.Text)) & "','" & SqlStr(Trim(docno.Text)) & "',"
-            mQuery = mQuery & "" & Val(tranno.Text) & ",0)"
+            mQuery = mQuery & Val(tranno.Text) & ",0)"
             mErrMessage = exec_sql(dsnCompType, dsnCompStr, mQuery)
             If Len(Trim(mErrMessage)) > 0 Then
                 MsgBox(mErrMessage)
